@@ -48,7 +48,7 @@ Partial Public Class Form1
         DaysCount += CInt(Mid(InDateH.Text, 1, 2))
 
         ' DaysCount is one-based, so day 1 of 1301 maps to StartDate itself.
-        InDateG.Text = CStr(DateAdd(DateInterval.Day, DaysCount - 1, StartDate))
+        InDateG.Value = DateAdd(DateInterval.Day, DaysCount - 1, StartDate)
 
     End Sub
     Private Sub CalcG_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalcG.Click

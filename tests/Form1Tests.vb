@@ -44,9 +44,20 @@ Public Class Form1Tests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CalcH_ConvertsHijriToGregorian()
+        Using Form As New Form1
+            Form.Show()
+            Form.InDateH.Text = "01/01/1420"
+            Assert.Null(ClickAndCloseBox(Form, Form.CalcH))
+            Assert.Equal(#4/17/1999#, Form.InDateG.Value.Date)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("", "Invalid Hijri Date the format is DD/MM/YYYY")>
     <InlineData("01/01/1300", "Only converts Hijri date between 1301 to 1450")>
+    <InlineData("30/01/1302", "Invalid Date Day, 29 is the month end")>
     Public Sub CalcH_AnswersBadInputWithAMessage(ByVal Input As String, ByVal Message As String)
         Using Form As New Form1
             Form.Show()
