@@ -236,8 +236,8 @@ Partial Public Class Form1
     Private Function Check_hdate() As Boolean
         ' Fields are read at fixed positions DD/MM/YYYY, and the separator characters are not
         ' inspected. Month, day and year are compared as strings. For same-length digit strings
-        ' this ordering matches numeric ordering.
-        If IsNumeric(Mid(InDateH.Text, 7, 4)) = False Or IsNumeric(Mid(InDateH.Text, 4, 2)) = False Or IsNumeric(Mid(InDateH.Text, 1, 2)) = False Or Mid(InDateH.Text, 4, 2) > "12" Or Mid(InDateH.Text, 1, 2) > "30" Then
+        ' this ordering matches numeric ordering. Day and month must also be at least 1.
+        If IsNumeric(Mid(InDateH.Text, 7, 4)) = False Or IsNumeric(Mid(InDateH.Text, 4, 2)) = False Or IsNumeric(Mid(InDateH.Text, 1, 2)) = False Or Mid(InDateH.Text, 4, 2) > "12" Or Mid(InDateH.Text, 1, 2) > "30" Or Val(Mid(InDateH.Text, 4, 2)) < 1 Or Val(Mid(InDateH.Text, 1, 2)) < 1 Then
             MsgBox("Invalid Hijri Date the format is DD/MM/YYYY")
             Return False
         End If

@@ -56,6 +56,8 @@ Public Class Form1Tests
 
     <Theory>
     <InlineData("", "Invalid Hijri Date the format is DD/MM/YYYY")>
+    <InlineData("00/01/1420", "Invalid Hijri Date the format is DD/MM/YYYY")>
+    <InlineData("01/00/1420", "Invalid Hijri Date the format is DD/MM/YYYY")>
     <InlineData("01/01/1300", "Only converts Hijri date between 1301 to 1450")>
     <InlineData("30/01/1302", "Invalid Date Day, 29 is the month end")>
     Public Sub CalcH_AnswersBadInputWithAMessage(ByVal Input As String, ByVal Message As String)
