@@ -53,22 +53,22 @@ Partial Public Class Form1
     End Sub
     Private Sub CalcG_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CalcG.Click
 
-        Dim I2, I3 As Integer
+        Dim MonthIndex, DaysCount As Integer
 
-        I2 = 0
+        MonthIndex = 0
         ' One-based day number, matching the - 1 in CalcH_Click. The picker's MinDate keeps it at
         ' 1 or more.
-        I3 = DateDiff(DateInterval.Day, StartDate, InDateG.Value, , ) + 1
+        DaysCount = DateDiff(DateInterval.Day, StartDate, InDateG.Value) + 1
 
-        ' Takes off whole months while the remaining days exceed the current month's length. I2
-        ' ends as the zero-based month index.
-        Do While I3 > 29 + Val(HDateSequence.Chars(I2))
-            I3 = I3 - 29 - Val(HDateSequence.Chars(I2))
-            I2 += 1
+        ' Takes off whole months while the remaining days exceed the current month's length.
+        ' MonthIndex ends as the zero-based month index.
+        Do While DaysCount > 29 + Val(HDateSequence.Chars(MonthIndex))
+            DaysCount = DaysCount - 29 - Val(HDateSequence.Chars(MonthIndex))
+            MonthIndex += 1
         Loop
 
-        ' For I2 = 13, the month is 13 Mod 12 + 1 = 2 and the year is 1301 + 1 = 1302.
-        InDateH.Text = Format(I3, "00") & "/" & Format(I2 Mod 12 + 1, "00") & "/" & CStr(1301 + I2 \ 12)
+        ' For MonthIndex = 13, the month is 13 Mod 12 + 1 = 2 and the year is 1301 + 1 = 1302.
+        InDateH.Text = Format(DaysCount, "00") & "/" & Format(MonthIndex Mod 12 + 1, "00") & "/" & CStr(1301 + MonthIndex \ 12)
 
     End Sub
 
